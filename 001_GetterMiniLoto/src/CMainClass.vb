@@ -18,7 +18,7 @@ Public Class XmlUtils
 
     Private Shared _instance As New XmlUtils()
     Private Shared _colHistInfo_instance As New GL.DataUtils.HistoryInfos()
-    Private Shared _colMailSetup_instance As New GL.DataUtils.MailSetupInfo()
+    Private Shared _colMailSetup_instance As New GL.MailSetupInfo()
 
     Public Shared Function GetInstance() As XmlUtils
         Return _instance
@@ -28,11 +28,11 @@ Public Class XmlUtils
         Return _colHistInfo_instance
     End Function
 
-    Public Shared Function GetMailSetupInfo() As GL.DataUtils.MailSetupInfo
+    Public Shared Function GetMailSetupInfo() As GL.MailSetupInfo
         Return _colMailSetup_instance
     End Function
 
-    Public Shared Sub SetMailSetupInfo(ByRef pMailSetupInfo As GL.DataUtils.MailSetupInfo)
+    Public Shared Sub SetMailSetupInfo(ByRef pMailSetupInfo As GL.MailSetupInfo)
         _colMailSetup_instance = pMailSetupInfo
     End Sub
 
@@ -92,7 +92,7 @@ Public Class XmlUtils
     End Sub
     ' シリアライズの実行
     Public Sub SerializeClass2()
-        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(GL.DataUtils.MailSetupInfo))
+        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(GL.MailSetupInfo))
         Using stream As New System.IO.FileStream(My.Resources.MailSetupFileName, System.IO.FileMode.Create)
             serializer.Serialize(stream, _colMailSetup_instance)
             stream.Close()
@@ -102,9 +102,9 @@ Public Class XmlUtils
 
     ' デシリアライズの実行
     Public Sub DeserializeClass2()
-        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(GL.DataUtils.MailSetupInfo))
+        Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(GL.MailSetupInfo))
         Using stream As New System.IO.FileStream(My.Resources.MailSetupFileName, System.IO.FileMode.Open)
-            _colMailSetup_instance = CType(serializer.Deserialize(stream), GL.DataUtils.MailSetupInfo)
+            _colMailSetup_instance = CType(serializer.Deserialize(stream), GL.MailSetupInfo)
         End Using
     End Sub
 End Class

@@ -167,7 +167,7 @@ Friend Class FrmMain
 
     Private Sub mnuCsvOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCsvOutput.Click
         Dim myHistoryInfo As HistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
-        Dim myHistoryInfos As GL.HistoryInfo
+        Dim myHistoryInfos As GL.DataUtils.HistoryInfo
         ' The writer opens miniloto.csv before the empty check below, so the file is created or
         ' truncated either way.
         Dim writer As New System.IO.StreamWriter("miniloto.csv")
