@@ -42,6 +42,9 @@ def render(title, draws, cell_class):
 class ResultsSite(http.server.BaseHTTPRequestHandler):
     data_file = ""
 
+    def log_message(self, format, *args):
+        pass  # quiet: the program's own messages tell what it fetched
+
     def do_GET(self):
         draws = load_draws(self.data_file)
         path = self.path.split("?")[0]

@@ -867,7 +867,7 @@
         Me.lstSort.Location = New System.Drawing.Point(448, 145)
         Me.lstSort.Name = "lstSort"
         Me.lstSort.Size = New System.Drawing.Size(48, 40)
-        Me.lstSort.Sorted = True
+        Me.lstSort.Sorted = False
         Me.lstSort.TabIndex = 45
         '
         'txtOffset
