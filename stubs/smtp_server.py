@@ -9,7 +9,9 @@ Usage: python3 smtp_server.py --port 2525 --account ACCOUNT --password PASSWORD 
 import argparse
 import email
 import email.policy
+import logging
 import threading
+import warnings
 
 from aiosmtpd.controller import Controller
 from aiosmtpd.smtp import AuthResult, LoginPassword
@@ -35,6 +37,8 @@ def main():
     parser.add_argument("--password", required=True)
     parser.add_argument("--outbox", required=True)
     args = parser.parse_args()
+    warnings.simplefilter("ignore")  # AUTH without TLS is what a stand-in on this machine wants
+    logging.getLogger("mail.log").setLevel(logging.ERROR)
 
     def authenticate(server, session, envelope, mechanism, auth_data):
         ok = (isinstance(auth_data, LoginPassword) and auth_data.login.decode() == args.account

@@ -3,31 +3,33 @@ Imports System.IO
 Public Class ProgramTests
     Private Const NoHistory As String = "当選履歴データがありません。" & vbCrLf & "インターネットに接続し、当選履歴データを取得して下さい。"
 
+    ''' <summary>Runs FrmMain.Main as the program starts, and ends it with ファイル > 終了.</summary>
+    Private Shared Function StartAndEnd() As Ui
+        Return Ui.Run(Sub(u)
+                          u.OnShown(Of FrmMain)(Sub(f)
+                                                    Assert.Equal("Getter Mini LOTO - MINI LOTOズバリ5点予想", f.Text)
+                                                    f.mnuEnd.PerformClick()
+                                                End Sub)
+                          FrmMain.Main()
+                      End Sub)
+    End Function
+
     <Fact>
-    Public Sub StartLoadsSavedFilesAndEndCloses()
+    Public Sub StartLoadsEachSavedFileThatIsPresent()
         NewFolder()
-        Dim ui1 = Ui.Run(Sub(u)
-                             u.OnShown(Of FrmMain)(Sub(f) f.mnuEnd.PerformClick())
-                             FrmMain.Main()
-                         End Sub)
-        Assert.Empty(ui1.Messages)
+        Assert.Empty(StartAndEnd().Messages)
         Assert.Equal(0, XmlUtils.GetHistoryInfos().Count)
 
         SaveHistory(50)
+        Restart()
+        Assert.Empty(StartAndEnd().Messages)
+        Assert.Equal(50, XmlUtils.GetHistoryInfos().Count)
+
+        NewFolder()
         XmlUtils.SetMailSetupInfo(New GetterMiniLoto.GL.MailSetupInfo With {.Smtp = CGLSecurityUtil.Encrypt("localhost"), .Port = 25})
         XmlUtils.GetInstance().SerializeClass2()
         Restart()
-        Dim title As String = Nothing
-        Dim ui2 = Ui.Run(Sub(u)
-                             u.OnShown(Of FrmMain)(Sub(f)
-                                                       title = f.Text
-                                                       f.mnuEnd.PerformClick()
-                                                   End Sub)
-                             FrmMain.Main()
-                         End Sub)
-        Assert.Empty(ui2.Messages)
-        Assert.Equal("Getter Mini LOTO - MINI LOTOズバリ5点予想", title)
-        Assert.Equal(50, XmlUtils.GetHistoryInfos().Count)
+        Assert.Empty(StartAndEnd().Messages)
         Assert.Equal("localhost", CGLSecurityUtil.Decrypt(XmlUtils.GetMailSetupInfo().Smtp))
         Assert.Equal(25, XmlUtils.GetMailSetupInfo().Port)
     End Sub

@@ -18,7 +18,6 @@ Friend Class Ui
     End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
-        mDispatched.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
             If Not f.Visible Or mDispatched.Contains(f) Then Continue For
             Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
@@ -28,12 +27,14 @@ Friend Class Ui
             ElseIf mPending.Count > 0 AndAlso mPending.Peek().Key.IsInstanceOfType(f) Then
                 Dim act = mPending.Dequeue().Value
                 mDispatched.Add(f)
+                AddHandler f.VisibleChanged, Sub() If Not f.Visible Then mDispatched.Remove(f)
                 ' Run from the message queue, so that a box the action opens is answered too.
                 f.BeginInvoke(New MethodInvoker(Sub()
                                                     Try
                                                         act(f)
                                                     Catch ex As Exception
                                                         mFailure = If(mFailure, ex)
+                                                        f.Close()
                                                     End Try
                                                 End Sub))
             End If

@@ -22,8 +22,8 @@ Friend Class FrmMain
         Try
             Dim xml As GL.DataUtils.XmlUtils
             xml = GL.DataUtils.XmlUtils.GetInstance()
-            xml.DeserializeClass()
-            xml.DeserializeClass2()
+            If System.IO.File.Exists(My.Resources.DataFileName) Then xml.DeserializeClass()
+            If System.IO.File.Exists(My.Resources.MailSetupFileName) Then xml.DeserializeClass2()
 
         Catch ex1 As System.IO.FileNotFoundException
         Catch ex As Exception
