@@ -41,8 +41,10 @@ Public Class DownloadTests
         Dim saved = File.ReadAllBytes(GetterMiniLoto.My.Resources.DataFileName)
         Using site As New StandIn("results_site.py", """" & Path.Combine(StubsFolder, "draws.csv") & """", 18080)
             Dim ui1 = Ui.Run(Sub(u)
-                                 u.OnShown(Of DownLoadDlg)(Sub(d) d.btnCancel.PerformClick())
-                                 StartMain().mnuGetHistory.PerformClick()
+                                 Dim main = StartMain()
+                                 ' Queued now, the click comes at the first page's DoEvents.
+                                 main.BeginInvoke(New MethodInvoker(Sub() Application.OpenForms.OfType(Of DownLoadDlg)().Single().btnCancel.PerformClick()))
+                                 main.mnuGetHistory.PerformClick()
                              End Sub)
             Assert.Equal({"当選履歴データの取得を中止しました。"}, ui1.Messages)
             Assert.Equal(saved, File.ReadAllBytes(GetterMiniLoto.My.Resources.DataFileName))

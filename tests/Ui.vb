@@ -63,7 +63,11 @@ Friend Class Ui
                                          ui.mFailure = If(ui.mFailure, ex)
                                      Finally
                                          timer.Dispose()
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                         ' The program's dialogs stay as hidden default instances: dispose them here, as
+                                         ' Mono's finalizer would otherwise lay them out on its own thread.
+                                         Dim defaults = GetterMiniLoto.My.MyProject.Forms
+                                         Dim hidden = defaults.GetType().GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Select(Function(field) field.GetValue(defaults))
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().Concat(hidden.OfType(Of Form)()).ToArray()
                                              f.Dispose()
                                          Next
                                      End Try
@@ -71,6 +75,10 @@ Friend Class Ui
         worker.SetApartmentState(ApartmentState.STA)
         worker.Start()
         If Not worker.Join(TimeSpan.FromMinutes(5)) Then Throw New TimeoutException("the steps did not end")
+        ' libgdiplus is not safe across threads: let the finalizers free the fonts and images of
+        ' these steps now, before the next steps draw.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If ui.mFailure IsNot Nothing Then Throw New Exception(ui.mFailure.ToString(), ui.mFailure)
         Return ui
     End Function
