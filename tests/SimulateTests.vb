@@ -10,13 +10,18 @@ Public Class SimulateTests
             Function(k) " " & String.Concat(sets.Skip(k * 5).Take(5).Select(Function(n) " " & n)) & "(" & sets.Skip(k * 5).Take(5).Intersect(drawn).Count() & ")"))
     End Function
 
-    ''' <summary>Runs the inputs given and closes the wait dialog with 閉じる: its list, then its last info line.</summary>
-    Private Shared Function Listed(ByVal f As FrmSimulate, ByVal percent As String, ByVal adjust As String, ByVal fromStage As String, ByVal toStage As String) As String()
-        f.txtPercent.Text = percent
-        f.txtAdjust.Text = adjust
-        f.txtFromStage.Text = fromStage
-        f.txtToStage.Text = toStage
+    ''' <summary>Enters percent, adjust, first and last stage, and presses the run button.</summary>
+    Private Shared Sub RunWith(ByVal f As FrmSimulate, ByVal inputs As String())
+        f.txtPercent.Text = inputs(0)
+        f.txtAdjust.Text = inputs(1)
+        f.txtFromStage.Text = inputs(2)
+        f.txtToStage.Text = inputs(3)
         f.btnRun.PerformClick()
+    End Sub
+
+    ''' <summary>Runs the inputs given and closes the wait dialog with 閉じる: its list, then its last info line.</summary>
+    Private Shared Function Listed(ByVal f As FrmSimulate, ByVal ParamArray inputs As String()) As String()
+        RunWith(f, inputs)
         Dim dlg = Application.OpenForms.OfType(Of SimulateWaitDlg)().Single()
         Assert.True(dlg.btnClose.Visible)
         Assert.False(dlg.btnCancel.Visible)
@@ -44,11 +49,7 @@ Public Class SimulateTests
                                                            Assert.Equal({Expected(0, 0, 44, hists), "中止しました。"}, Listed(f, "0", "0", "44", "59"))
 
                                                            For Each bad In {({"0", "0", "50", ""}), ({"0", "x", "50", "52"}), ({"0", "0", "43", "52"}), ({"0", "0", "50", "60"})}
-                                                               f.txtPercent.Text = bad(0)
-                                                               f.txtAdjust.Text = bad(1)
-                                                               f.txtFromStage.Text = bad(2)
-                                                               f.txtToStage.Text = bad(3)
-                                                               f.btnRun.PerformClick()
+                                                               RunWith(f, bad)
                                                            Next
                                                            Assert.Empty(Application.OpenForms.OfType(Of SimulateWaitDlg)())
                                                            f.Close()

@@ -41,16 +41,6 @@ Friend Class Ui
         Next
     End Sub
 
-    ''' <summary>Pumps messages until done is true; fails after the time given.</summary>
-    Public Sub WaitFor(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 30)
-        Dim limit = Date.Now.AddSeconds(seconds)
-        While Not done()
-            If Date.Now > limit Then Throw New TimeoutException("still waiting")
-            Application.DoEvents()
-            Thread.Sleep(20)
-        End While
-    End Sub
-
     Public Shared Function Run(ByVal steps As Action(Of Ui)) As Ui
         Dim ui As New Ui
         Dim worker As New Thread(Sub()
