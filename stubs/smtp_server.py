@@ -43,7 +43,7 @@ def main():
     def authenticate(server, session, envelope, mechanism, auth_data):
         ok = (isinstance(auth_data, LoginPassword) and auth_data.login.decode() == args.account
               and auth_data.password.decode() == args.password)
-        return AuthResult(success=ok)
+        return AuthResult(success=ok, handled=False)  # handled=False: aiosmtpd sends the 535 reply
 
     controller = Controller(Outbox(args.outbox), hostname="127.0.0.1", port=args.port,
                             authenticator=authenticate, auth_required=True, auth_require_tls=False)

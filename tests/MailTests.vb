@@ -87,8 +87,15 @@ Public Class MailTests
                                                                f.btnSend.PerformClick()
                                                                Assert.False(File.Exists(outbox))
                                                                f.btnSend.PerformClick()
+                                                               Assert.False(File.Exists(outbox))
+                                                               Assert.True(f.Visible)
+                                                               f.btnSend.PerformClick()
                                                            End Sub)
                                  u.OnShown(Of FrmPassword)(Sub(p) p.btnCancel.PerformClick())
+                                 u.OnShown(Of FrmPassword)(Sub(p)
+                                                               p.mtxtPassword.Text = "wrong"
+                                                               p.btnOK.PerformClick()
+                                                           End Sub)
                                  u.OnShown(Of FrmPassword)(Sub(p)
                                                                p.mtxtPassword.Text = "secret"
                                                                p.btnOK.PerformClick()
@@ -97,6 +104,8 @@ Public Class MailTests
                                  Dim sets = main.getExpect.FirstResults.Cast(Of Object)().Select(Function(n) " " & CStr(n).PadLeft(2)).ToArray()
                                  body = String.Join(vbLf, Enumerable.Range(0, 5).Select(Function(k) CStr(k + 1).PadLeft(2) & "." & String.Concat(sets.Skip(k * 5).Take(5))))
                              End Sub)
+            Assert.StartsWith("535 5.7.8 Authentication credentials invalid", ui1.Messages(2))
+            ui1.Messages.RemoveAt(2)
             Assert.Equal({"メール送信設定画面にて必要な情報を設定して下さい。", "送信先メールアドレスを入力して下さい。", "メールを送信しました。"}, ui1.Messages)
         End Using
         Assert.Equal("From: from@example.com" & vbLf & "To: reader@example.com" & vbLf & "Subject: 第61回予想" & vbLf & vbLf & body & vbLf & "." & vbLf,
