@@ -15,6 +15,7 @@ Public Class GLHttpComm : Implements IDisposable
     Private stHtml As Stream
 
     Public Sub Dispose() Implements System.IDisposable.Dispose
+        wcClient.Dispose()
         MyBase.Finalize()
     End Sub
 
