@@ -3,8 +3,9 @@
 
 Built on aiosmtpd (Debian's python3-aiosmtpd). It listens on this machine only, offers AUTH LOGIN
 and PLAIN without TLS, takes mail only after a login with the account and password it is started
-with, and appends each message it accepts (sender, recipients, subject, body) to the outbox file.
-Usage: python3 smtp_server.py --port 2525 --account ACCOUNT --password PASSWORD --outbox FILE
+with (started without them, it takes mail with no login), and appends each message it accepts
+(sender, recipients, subject, body) to the outbox file.
+Usage: python3 smtp_server.py --port 2525 [--account ACCOUNT --password PASSWORD] --outbox FILE
 """
 import argparse
 import email
@@ -33,8 +34,8 @@ class Outbox:
 def main():
     parser = argparse.ArgumentParser(description=__doc__.splitlines()[0])
     parser.add_argument("--port", type=int, default=2525)
-    parser.add_argument("--account", required=True)
-    parser.add_argument("--password", required=True)
+    parser.add_argument("--account")
+    parser.add_argument("--password")
     parser.add_argument("--outbox", required=True)
     args = parser.parse_args()
     warnings.simplefilter("ignore")  # AUTH without TLS is what a stand-in on this machine wants
@@ -46,7 +47,7 @@ def main():
         return AuthResult(success=ok, handled=False)  # handled=False: aiosmtpd sends the 535 reply
 
     controller = Controller(Outbox(args.outbox), hostname="127.0.0.1", port=args.port,
-                            authenticator=authenticate, auth_required=True, auth_require_tls=False)
+                            authenticator=authenticate, auth_required=args.account is not None, auth_require_tls=False)
     controller.start()
     print(f"SMTP stand-in on 127.0.0.1:{args.port}, writing to {args.outbox}", flush=True)
     threading.Event().wait()

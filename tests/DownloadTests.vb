@@ -32,6 +32,10 @@ Public Class DownloadTests
         Restart()
         XmlUtils.GetInstance().DeserializeClass()
         Assert.Equal(1446, XmlUtils.GetHistoryInfos().Count)
+        ' Saving over the file replaces it.
+        XmlUtils.GetInstance().SerializeClass()
+        XmlUtils.GetInstance().DeserializeClass()
+        Assert.Equal(1446, XmlUtils.GetHistoryInfos().Count)
     End Sub
 
     <Fact>
@@ -54,6 +58,16 @@ Public Class DownloadTests
         Dim ui2 = Ui.Run(Sub(u) StartMain().mnuGetHistory.PerformClick())
         Assert.Single(ui2.Messages)
         Assert.Contains("GLHttpComm.GetHtml", ui2.Messages(0))
+        Assert.Equal(saved, File.ReadAllBytes(GetterMiniLoto.My.Resources.DataFileName))
+
+        ' A month whose page fails stops the download too, rather than saving the history with a gap.
+        File.WriteAllLines("draws.csv", File.ReadAllLines(Path.Combine(StubsFolder, "draws.csv")).Where(Function(l) Not l.Contains(",2025/06/")))
+        Restart()
+        Using site As New StandIn("results_site.py", """" & Path.GetFullPath("draws.csv") & """", 18080)
+            Dim ui3 = Ui.Run(Sub(u) StartMain().mnuGetHistory.PerformClick())
+            Assert.Single(ui3.Messages)
+            Assert.Contains("(404) Not Found", ui3.Messages(0))
+        End Using
         Assert.Equal(saved, File.ReadAllBytes(GetterMiniLoto.My.Resources.DataFileName))
     End Sub
 

@@ -44,6 +44,8 @@ Public Class MailTests
                                                             f.txtSmtp.Text = "localhost"
                                                             f.txtPort.Text = "25a"
                                                             f.btnSave.PerformClick()
+                                                            f.txtPort.Text = "25.0"
+                                                            f.btnSave.PerformClick()
                                                             f.ckCredential.Checked = True
                                                             enabled.AddRange({f.txtAccount.Enabled, f.mtxtPassword.Enabled, f.ckSavePassword.Enabled})
                                                             f.btnSave.PerformClick()
@@ -57,6 +59,7 @@ Public Class MailTests
                              Assert.Equal(expected, Shown(u, main))
                          End Sub)
         Assert.Equal({"送信先メールアドレス" & vbNewLine & "送信元メールアドレス" & vbNewLine & "送信メール(SMTP)サーバー" & vbNewLine & "サーバーのポート番号" & vbNewLine & "を入力して下さい。",
+                      "サーバーのポート番号は数値で入力して下さい。",
                       "サーバーのポート番号は数値で入力して下さい。",
                       "アカウント名" & vbNewLine & "パスワード" & vbNewLine & "を入力して下さい。"}, ui1.Messages)
         Assert.Equal({True, True, True, False, False, False}, enabled)
@@ -108,7 +111,24 @@ Public Class MailTests
             ui1.Messages.RemoveAt(2)
             Assert.Equal({"メール送信設定画面にて必要な情報を設定して下さい。", "送信先メールアドレスを入力して下さい。", "メールを送信しました。"}, ui1.Messages)
         End Using
-        Assert.Equal("From: from@example.com" & vbLf & "To: reader@example.com" & vbLf & "Subject: 第61回予想" & vbLf & vbLf & body & vbLf & "." & vbLf,
+
+        ' With 認証 off, no account or password is needed, and the mail goes to a server that asks for no login.
+        Using smtp As New StandIn("smtp_server.py", "--port " & Port & " --outbox """ & outbox & """", Port)
+            Dim ui2 = Ui.Run(Sub(u)
+                                 Dim main = StartMain()
+                                 main.btnRunLoto6.PerformClick()
+                                 u.OnShown(Of FrmMailSetup)(Sub(f)
+                                                                f.ckCredential.Checked = False
+                                                                f.btnSave.PerformClick()
+                                                            End Sub)
+                                 main.mnuMailSetup.PerformClick()
+                                 u.OnShown(Of FrmMailSend)(Sub(f) f.btnSend.PerformClick())
+                                 main.mnuSendMail.PerformClick()
+                             End Sub)
+            Assert.Equal({"メールを送信しました。"}, ui2.Messages)
+        End Using
+        Assert.Equal("From: from@example.com" & vbLf & "To: reader@example.com" & vbLf & "Subject: 第61回予想" & vbLf & vbLf & body & vbLf & "." & vbLf &
+                     "From: from@example.com" & vbLf & "To: to@example.com" & vbLf & "Subject: 第61回予想" & vbLf & vbLf & body & vbLf & "." & vbLf,
                      File.ReadAllText(outbox).Replace(vbCrLf, vbLf))
     End Sub
 End Class

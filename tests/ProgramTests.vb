@@ -83,6 +83,10 @@ Public Class ProgramTests
                                  Assert.Equal(5, shown.Distinct().Count())
                                  rows.Add(shown)
                              Next
+                             ' Without a stage, the prediction is for the draw after the latest one held.
+                             Dim omitted As New GetterMiniLoto.GL.Expect
+                             omitted.DoExpect2()
+                             Assert.Equal(main.getExpect.FirstResults.Cast(Of Object)(), omitted.FirstResults.Cast(Of Object)())
                              main.mnuCsvOutput.PerformClick()
                              main.mnuExpectOutput.PerformClick()
                          End Sub)

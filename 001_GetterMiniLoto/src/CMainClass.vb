@@ -76,7 +76,7 @@ Public Class XmlUtils
     ' シリアライズの実行
     Public Sub SerializeClass()
         Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(GL.DataUtils.HistoryInfos))
-        Using stream As New System.IO.FileStream(My.Resources.DataFileName, System.IO.FileMode.Append)
+        Using stream As New System.IO.FileStream(My.Resources.DataFileName, System.IO.FileMode.Create)
             serializer.Serialize(stream, _colHistInfo_instance)
             stream.Close()
         End Using

@@ -99,9 +99,10 @@ Partial Public Class DownLoadDlg
 
 			Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(HistoryInfos))
 			' FileMode.Create replaces the whole data file with the full history each time.
-			Dim fs As New System.IO.FileStream(My.Resources.DataFileName, System.IO.FileMode.Create)
-			serializer.Serialize(fs, historyinfos)
-			fs.Close()
+			Using fs As New System.IO.FileStream(My.Resources.DataFileName, System.IO.FileMode.Create)
+				serializer.Serialize(fs, historyinfos)
+				fs.Close()
+			End Using
 		Catch ex As System.Exception
 			' Err tells the caller the download failed; the dialog is closed in Finally either
 			' way.
@@ -222,9 +223,9 @@ Partial Public Class DownLoadDlg
 				sLatestString = RevStr(sLatestString)
 				cHttpUtil.SetHistoryInfo(sLatestString, historyinfos)
 			Catch ex As System.Net.WebException
+				' A month that fails stops the download, so the history is not saved with a gap.
+				Throw
 			Finally
-				' Advancing in Finally means a month whose page raised WebException is
-				' skipped, not retried, in this run.
 				bDate = bDate.AddMonths(1)
 				pbDownloading.Increment(1)
 				Me.Update()

@@ -53,12 +53,12 @@ Public Class FrmMailSend
             End If
             iTimeout = oMailSetupInfo.Timeout
 
-            ' The password is required here only when it is saved. Otherwise it is asked for at
-            ' send time.
+            ' Account and password are required only when the server needs a login, and the
+            ' password only when it is saved. Otherwise it is asked for at send time.
             If "".Equals(sFromAddress) Or _
                "".Equals(sToAddress) Or _
-               "".Equals(sAccount) Or _
-               ((bSavePassword) And "".Equals(sPassword)) Or _
+               (bCredential And "".Equals(sAccount)) Or _
+               ((bCredential And bSavePassword) And "".Equals(sPassword)) Or _
                "".Equals(sSmtp) Or _
                 iPort = -1 Or _
                 iTimeout = -1 Then
@@ -84,14 +84,16 @@ Public Class FrmMailSend
         ' shown by the catch below.
         If "".Equals(body) Then
             GL.MsgUtils.MsgBoxUtils.ShowWarning("送信先メールアドレスを入力して下さい。")
+            client.Dispose()
             Exit Sub
         End If
 
         Dim oMailSetupInfo As GL.MailSetupInfo = GL.DataUtils.XmlUtils.GetMailSetupInfo()
-        ' Settings are read again here. When the password is not saved, it is asked for on every
-        ' send, and Cancel stops without sending.
-        If Not (oMailSetupInfo.SavePassword) Then
+        ' Settings are read again here. When a login is needed and the password is not saved, it
+        ' is asked for on every send, and Cancel stops without sending.
+        If bCredential And Not (oMailSetupInfo.SavePassword) Then
             If FrmPassword.ShowDialog() = Windows.Forms.DialogResult.Cancel Then
+                client.Dispose()
                 Exit Sub
             End If
             sPassword = FrmPassword.Password
@@ -117,6 +119,7 @@ Public Class FrmMailSend
         Finally
             ' Runs on both success and failure, so the wait cursor never stays.
             Cursor.Current = Cursors.Default
+            client.Dispose()
         End Try
     End Sub
     ' キャンセルイベント

@@ -80,7 +80,7 @@ Public Class FrmMailSetup
             Exit Sub
         End If
 
-        If Not IsNumeric(txtPort.Text) Then
+        If Not Integer.TryParse(txtPort.Text, Nothing) Then
             MsgBoxUtils.ShowWarning(txtPort.Tag & "は数値で入力して下さい。")
             Exit Sub
         End If

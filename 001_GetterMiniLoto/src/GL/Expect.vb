@@ -194,6 +194,10 @@ Namespace GL
 
 				'基数となる当選結果を取得
 				historyinfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
+				If pStage = 0 Then
+					' An omitted stage means the latest draw held, as FrmMain passes it.
+					pStage = historyinfos.Item(historyinfos.Count).Stage
+				End If
 
 				' The seed draw is pTerm positions before pStage, e.g. pStage 1000 and pTerm 43
 				' pick item 957. Each seed is A*u*(1-u) with u = number/pPercent; "/" is floating
