@@ -92,9 +92,9 @@ Namespace GL
 				If (pPercent = 0 Or pAdjust = 0) Then
 					pTerm = Integer.Parse(FrmMain.txtTerm.Text)
 					idx2 = 1
-					Dim sign As Integer = 0
-					' sign counts only sets DoExpectGrp2 accepted; idx2 counts every attempt.
-					Do While sign < 5
+					Dim accepted As Integer = 0
+					' accepted counts only sets DoExpectGrp2 accepted; idx2 counts every attempt.
+					Do While accepted < 5
 						Select Case idx2
 							Case 1
 								pAdjust2 = 3.76
@@ -127,7 +127,7 @@ Namespace GL
 								pTerm = 43
 						End Select
 						If DoExpectGrp2(pPercent, pAdjust2, pTerm, pStage) Then
-							sign = sign + 1
+							accepted = accepted + 1
 						End If
 						idx2 = idx2 + 1
 					Loop
@@ -157,11 +157,8 @@ Namespace GL
 		''' <remarks></remarks>
 		Private Function DoExpectGrp2(ByVal pPercent As Integer, ByVal pAdjust As Double, Optional ByVal pTerm As Integer = 0, Optional ByVal pStage As Integer = 0) As Boolean
 			Dim numdata() As Integer = New Integer(4) {}  '配列の大きさを指定 ０，１，２，３，４　：５個
-			Dim historyinfos As HistoryInfos = New HistoryInfos
-			Dim historyinfo As HistoryInfo = New HistoryInfo
-			Dim dblHozonnoritsu As Integer
-			Dim dblPercent As Integer
-			Dim dblAdjusts As Double
+			Dim historyinfos As HistoryInfos
+			Dim historyinfo As HistoryInfo
 			Dim ColTmpResults As Collection
 			Dim x1 As Double
 			Dim x2 As Double
@@ -176,9 +173,6 @@ Namespace GL
 			Dim bExist As Boolean
 
 			Try
-				dblAdjusts = pAdjust
-				dblPercent = pPercent
-				dblHozonnoritsu = pTerm
 				ColTmpResults = New Collection
 
 				'x(n) = A*x(n-1)(1-x(n-1))
@@ -189,7 +183,7 @@ Namespace GL
 
 				If pTerm = 0 Then
 					'予測を立てる時の回数
-					dblHozonnoritsu = Integer.Parse(FrmMain.txtTerm.Text)
+					pTerm = Integer.Parse(FrmMain.txtTerm.Text)
 				End If
 
 				'基数となる当選結果を取得
@@ -203,33 +197,33 @@ Namespace GL
 				' pick item 957. Each seed is A*u*(1-u) with u = number/pPercent; "/" is floating
 				' division even on Integers, so 12 with pPercent 189 and A 3.76 gives about
 				' 0.2236.
-				historyinfo = historyinfos.Item(pStage - dblHozonnoritsu)
+				historyinfo = historyinfos.Item(pStage - pTerm)
 
 				'Nまでの X(0) を求める
 
-				x1 = dblAdjusts * Math.Round(historyinfo.MainNum1 / dblPercent, 9) * (1 - Math.Round(historyinfo.MainNum1 / dblPercent, 9))
-				x2 = dblAdjusts * Math.Round(historyinfo.MainNum2 / dblPercent, 9) * (1 - Math.Round(historyinfo.MainNum2 / dblPercent, 9))
-				x3 = dblAdjusts * Math.Round(historyinfo.MainNum3 / dblPercent, 9) * (1 - Math.Round(historyinfo.MainNum3 / dblPercent, 9))
-				x4 = dblAdjusts * Math.Round(historyinfo.MainNum4 / dblPercent, 9) * (1 - Math.Round(historyinfo.MainNum4 / dblPercent, 9))
-				x5 = dblAdjusts * Math.Round(historyinfo.MainNum5 / dblPercent, 9) * (1 - Math.Round(historyinfo.MainNum5 / dblPercent, 9))
+				x1 = pAdjust * Math.Round(historyinfo.MainNum1 / pPercent, 9) * (1 - Math.Round(historyinfo.MainNum1 / pPercent, 9))
+				x2 = pAdjust * Math.Round(historyinfo.MainNum2 / pPercent, 9) * (1 - Math.Round(historyinfo.MainNum2 / pPercent, 9))
+				x3 = pAdjust * Math.Round(historyinfo.MainNum3 / pPercent, 9) * (1 - Math.Round(historyinfo.MainNum3 / pPercent, 9))
+				x4 = pAdjust * Math.Round(historyinfo.MainNum4 / pPercent, 9) * (1 - Math.Round(historyinfo.MainNum4 / pPercent, 9))
+				x5 = pAdjust * Math.Round(historyinfo.MainNum5 / pPercent, 9) * (1 - Math.Round(historyinfo.MainNum5 / pPercent, 9))
 
 				'Nまでを求める
 				For idx1 As Integer = historyinfo.Stage + 1 To pStage
 					' The logistic map is applied once per stage from the seed up to pStage; with
 					' A at most 4 and x in [0,1], x stays in [0,1].
-					x1 = dblAdjusts * x1 * (1 - x1)
-					x2 = dblAdjusts * x2 * (1 - x2)
-					x3 = dblAdjusts * x3 * (1 - x3)
-					x4 = dblAdjusts * x4 * (1 - x4)
-					x5 = dblAdjusts * x5 * (1 - x5)
+					x1 = pAdjust * x1 * (1 - x1)
+					x2 = pAdjust * x2 * (1 - x2)
+					x3 = pAdjust * x3 * (1 - x3)
+					x4 = pAdjust * x4 * (1 - x4)
+					x5 = pAdjust * x5 * (1 - x5)
 				Next
 
 				'保存率を求める
-				Result1 = dblAdjusts * Math.Round(x1 * (1 - x1), 9) * 31
-				Result2 = dblAdjusts * Math.Round(x2 * (1 - x2), 9) * 31
-				Result3 = dblAdjusts * Math.Round(x3 * (1 - x3), 9) * 31
-				Result4 = dblAdjusts * Math.Round(x4 * (1 - x4), 9) * 31
-				Result5 = dblAdjusts * Math.Round(x5 * (1 - x5), 9) * 31
+				Result1 = pAdjust * Math.Round(x1 * (1 - x1), 9) * Constant.G_LOTO6_NUMBER
+				Result2 = pAdjust * Math.Round(x2 * (1 - x2), 9) * Constant.G_LOTO6_NUMBER
+				Result3 = pAdjust * Math.Round(x3 * (1 - x3), 9) * Constant.G_LOTO6_NUMBER
+				Result4 = pAdjust * Math.Round(x4 * (1 - x4), 9) * Constant.G_LOTO6_NUMBER
+				Result5 = pAdjust * Math.Round(x5 * (1 - x5), 9) * Constant.G_LOTO6_NUMBER
 
 				' Results are clamped to 1..31.
 				Result1 = IIf(Result1 < 1, 1, Result1)
@@ -238,25 +232,25 @@ Namespace GL
 				Result4 = IIf(Result4 < 1, 1, Result4)
 				Result5 = IIf(Result5 < 1, 1, Result5)
 
-				Result1 = IIf(Result1 > 31, 31, Result1)
-				Result2 = IIf(Result2 > 31, 31, Result2)
-				Result3 = IIf(Result3 > 31, 31, Result3)
-				Result4 = IIf(Result4 > 31, 31, Result4)
-				Result5 = IIf(Result5 > 31, 31, Result5)
+				Result1 = IIf(Result1 > Constant.G_LOTO6_NUMBER, Constant.G_LOTO6_NUMBER, Result1)
+				Result2 = IIf(Result2 > Constant.G_LOTO6_NUMBER, Constant.G_LOTO6_NUMBER, Result2)
+				Result3 = IIf(Result3 > Constant.G_LOTO6_NUMBER, Constant.G_LOTO6_NUMBER, Result3)
+				Result4 = IIf(Result4 > Constant.G_LOTO6_NUMBER, Constant.G_LOTO6_NUMBER, Result4)
+				Result5 = IIf(Result5 > Constant.G_LOTO6_NUMBER, Constant.G_LOTO6_NUMBER, Result5)
 
-				ColTmpResults.Add(Integer.Parse(Result1))
-				ColTmpResults.Add(Integer.Parse(Result2))
-				ColTmpResults.Add(Integer.Parse(Result3))
-				ColTmpResults.Add(Integer.Parse(Result4))
-				ColTmpResults.Add(Integer.Parse(Result5))
+				ColTmpResults.Add(Result1)
+				ColTmpResults.Add(Result2)
+				ColTmpResults.Add(Result3)
+				ColTmpResults.Add(Result4)
+				ColTmpResults.Add(Result5)
 				''最初の取得
 				For i As Integer = 1 To ColTmpResults.Count Step 5
 					' ColTmpResults holds exactly five values, so this body runs once.
-					numdata(0) = Integer.Parse(ColTmpResults.Item(i + 0).ToString)
-					numdata(1) = Integer.Parse(ColTmpResults.Item(i + 1).ToString)
-					numdata(2) = Integer.Parse(ColTmpResults.Item(i + 2).ToString)
-					numdata(3) = Integer.Parse(ColTmpResults.Item(i + 3).ToString)
-					numdata(4) = Integer.Parse(ColTmpResults.Item(i + 4).ToString)
+					numdata(0) = ColTmpResults.Item(i)
+					numdata(1) = ColTmpResults.Item(i + 1)
+					numdata(2) = ColTmpResults.Item(i + 2)
+					numdata(3) = ColTmpResults.Item(i + 3)
+					numdata(4) = ColTmpResults.Item(i + 4)
 
 					' Sorting lets sets be compared position by position.
 					Array.Sort(numdata)
@@ -278,10 +272,10 @@ Namespace GL
 						' Accepted sets are stored flat, five entries per set in ascending order.
 						For i2 As Integer = 1 To Me.mvarFirstResults.Count Step 5
 							If (numdata(0) = Me.mvarFirstResults.Item(i2)) And _
-							 (numdata(1) = Me.mvarFirstResults.Item((i2 + 1))) And _
-							 (numdata(2) = Me.mvarFirstResults.Item((i2 + 2))) And _
-							 (numdata(3) = Me.mvarFirstResults.Item((i2 + 3))) And _
-							 (numdata(4) = Me.mvarFirstResults.Item((i2 + 4))) Then
+							 (numdata(1) = Me.mvarFirstResults.Item(i2 + 1)) And _
+							 (numdata(2) = Me.mvarFirstResults.Item(i2 + 2)) And _
+							 (numdata(3) = Me.mvarFirstResults.Item(i2 + 3)) And _
+							 (numdata(4) = Me.mvarFirstResults.Item(i2 + 4)) Then
 								bExist = False
 								GoTo Exit_Sub
 							End If
