@@ -225,7 +225,7 @@ Friend Class NumberInfos
         ' Int16, so more than 32767 entries overflows.
         Try
             ' １から31まで
-            For iRow = 1 To 31
+            For iRow = 1 To Constant.G_LOTO6_NUMBER
                 HitCount = 0
                 ChainCount = 0
                 CurrentChainCount = 0
@@ -247,7 +247,7 @@ Friend Class NumberInfos
                         Case Else
                             ' A run counts only when a miss ends it. Six hits then a miss adds 1,
                             ' but a run still open at the end of the scan adds nothing.
-                            If CurrentChainCount >= 5 Then
+                            If CurrentChainCount >= Constant.M_LOTO6_CHAINS Then
                                 ChainCount = ChainCount + 1
                             End If
                             CurrentChainCount = 0
@@ -295,17 +295,17 @@ Friend Class NumberInfos
         Dim pCNumberInfo As NumberInfo = Nothing
         Dim NoHitCounter As Int32
         Dim bHit As Boolean
-        Dim CurrentNoHitCounter As Int32
+        Dim CurrentHitCounter As Int32
 
         Try
             ' １から31まで
-            For iRow = 1 To 31
+            For iRow = 1 To Constant.G_LOTO6_NUMBER
                 HitCount = 0
                 ChainCount = 0
                 CurrentChainCount = 0
                 NoHitCounter = 0
                 bHit = False
-                CurrentNoHitCounter = 0
+                CurrentHitCounter = 0
 
                 ' 対象数だけ履歴を見て数える
                 For iCol = 1 To pCHistoryInfos.Count - pStage
@@ -317,15 +317,15 @@ Friend Class NumberInfos
                             bHit = True
                             ' Counts consecutive hits; for example, miss, hit, hit ends at 2, and
                             ' any miss resets it to 0.
-                            CurrentNoHitCounter = CurrentNoHitCounter + 1
+                            CurrentHitCounter = CurrentHitCounter + 1
                         Case Else
-                            If CurrentChainCount >= 5 Then
+                            If CurrentChainCount >= Constant.M_LOTO6_CHAINS Then
                                 ChainCount = ChainCount + 1
                             End If
                             CurrentChainCount = 0
                             NoHitCounter = NoHitCounter + 1
                             bHit = False
-                            CurrentNoHitCounter = 0
+                            CurrentHitCounter = 0
                     End Select
                 Next
 
@@ -334,7 +334,7 @@ Friend Class NumberInfos
                 pCNumberInfo.HitCount = HitCount
                 pCNumberInfo.NoHitCount = NoHitCounter
                 pCNumberInfo.isLastHit = bHit
-                pCNumberInfo.LastHitCount = CurrentNoHitCounter
+                pCNumberInfo.LastHitCount = CurrentHitCounter
                 pCNumberInfo.MyNumber = iRow
 
                 Me.Add(pCNumberInfo, CStr(iRow))
