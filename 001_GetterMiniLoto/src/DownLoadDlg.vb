@@ -36,14 +36,11 @@ Partial Public Class DownLoadDlg
 	''' </summary>
 	''' <remarks></remarks>
 	Public Sub DownLoad()
-		'西暦を和暦に変換するため
-		Dim jp As New System.Globalization.JapaneseCalendar
 		Dim historyinfos As HistoryInfos
 		Dim bDate As Date
 		Dim sDate() As String
 		Dim sHtmlString As String = ""
 		Dim sLatestString As String = ""
-		Dim sParseString As String = ""
 
 		Try
 			Me.Show()
@@ -190,8 +187,6 @@ Partial Public Class DownLoadDlg
 	''' </summary>
 	''' <remarks></remarks>
 	Private Sub GetHistoryNewLayout()
-		'西暦を和暦に変換するため
-		Dim jp As New System.Globalization.JapaneseCalendar
 		'当選結果ファイル名
 		Dim historyinfos As HistoryInfos
 		Dim bDate As Date
@@ -252,16 +247,16 @@ Partial Public Class DownLoadDlg
 
 		idx = s1.GetUpperBound(0)
 		While idx >= 0
-			s2(idx2) = s1((idx - (8 - 1)))
-			s2((idx2 + 1)) = s1((idx - (7 - 1)))
-			s2((idx2 + 2)) = s1((idx - (6 - 1)))
-			s2((idx2 + 3)) = s1((idx - (5 - 1)))
-			s2((idx2 + 4)) = s1((idx - (4 - 1)))
-			s2((idx2 + 5)) = s1((idx - (3 - 1)))
-			s2((idx2 + 6)) = s1((idx - (2 - 1)))
-			s2((idx2 + 7)) = s1((idx - (1 - 1)))
+			s2(idx2) = s1(idx - 7)
+			s2(idx2 + 1) = s1(idx - 6)
+			s2(idx2 + 2) = s1(idx - 5)
+			s2(idx2 + 3) = s1(idx - 4)
+			s2(idx2 + 4) = s1(idx - 3)
+			s2(idx2 + 5) = s1(idx - 2)
+			s2(idx2 + 6) = s1(idx - 1)
+			s2(idx2 + 7) = s1(idx)
 			idx2 = idx2 + 8
-			idx = idx + (-8)
+			idx = idx - 8
 		End While
 
 		For idx = 0 To s2.GetUpperBound(0)
