@@ -18,7 +18,7 @@ Public Class XmlUtils
 
     Private Shared _instance As New XmlUtils()
     Private Shared _colHistInfo_instance As New GL.DataUtils.HistoryInfos()
-    Private Shared _colMailSetup_instance As New GL.MailSetupInfo()
+    Private Shared _mailSetup_instance As New GL.MailSetupInfo()
 
     Public Shared Function GetInstance() As XmlUtils
         Return _instance
@@ -29,11 +29,11 @@ Public Class XmlUtils
     End Function
 
     Public Shared Function GetMailSetupInfo() As GL.MailSetupInfo
-        Return _colMailSetup_instance
+        Return _mailSetup_instance
     End Function
 
     Public Shared Sub SetMailSetupInfo(ByRef pMailSetupInfo As GL.MailSetupInfo)
-        _colMailSetup_instance = pMailSetupInfo
+        _mailSetup_instance = pMailSetupInfo
     End Sub
 
     Public Sub TestMethod1(ByRef pCHistoryInfos As GL.DataUtils.HistoryInfos)
@@ -50,7 +50,7 @@ Public Class XmlUtils
                 If Not ";".Equals(Column(0).Substring(0, 1)) Then
                     histInfo = New GL.DataUtils.HistoryInfo()
                     histInfo.Stage = CType(Column(0), Integer)
-                    histInfo.LotteryDay = CType(Column(1), String)
+                    histInfo.LotteryDay = Column(1)
                     histInfo.MainNum1 = CType(Column(2), Short)
                     histInfo.MainNum2 = CType(Column(3), Short)
                     histInfo.MainNum3 = CType(Column(4), Short)
@@ -94,7 +94,7 @@ Public Class XmlUtils
     Public Sub SerializeClass2()
         Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(GL.MailSetupInfo))
         Using stream As New System.IO.FileStream(My.Resources.MailSetupFileName, System.IO.FileMode.Create)
-            serializer.Serialize(stream, _colMailSetup_instance)
+            serializer.Serialize(stream, _mailSetup_instance)
             stream.Close()
         End Using
     End Sub
@@ -104,7 +104,7 @@ Public Class XmlUtils
     Public Sub DeserializeClass2()
         Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(GL.MailSetupInfo))
         Using stream As New System.IO.FileStream(My.Resources.MailSetupFileName, System.IO.FileMode.Open)
-            _colMailSetup_instance = CType(serializer.Deserialize(stream), GL.MailSetupInfo)
+            _mailSetup_instance = CType(serializer.Deserialize(stream), GL.MailSetupInfo)
         End Using
     End Sub
 End Class
@@ -114,9 +114,7 @@ Public Class CGLHttpUtil
     Inherits GLHttpComm
 
     Public Function Parse(ByVal HtmlContent As String) As String
-        Dim Source As String = ""
-
-        Source = IdentifyHits(HtmlContent)
+        Dim Source As String = IdentifyHits(HtmlContent)
         Source = Source.Replace("第", "")
         Source = Source.Replace("<br/>", "")
         Source = Source.Replace("<br />", "")
@@ -141,8 +139,7 @@ Public Class CGLHttpUtil
     End Function
 
     Public Function Parse2(ByVal HtmlContent As String) As String
-        Dim Source As String = ""
-        Source = IdentifyHits2(HtmlContent)
+        Dim Source As String = IdentifyHits2(HtmlContent)
         Source = Source.Replace("第", "")
         Source = Source.Replace("<br/>", "")
         Source = Source.Replace("<br />", "")
@@ -168,17 +165,15 @@ Public Class CGLHttpUtil
     End Function
 
     Public Sub SetHistoryInfo(ByVal ParseStr As String, ByRef HistInfos As GL.DataUtils.HistoryInfos)
-        Dim Source As String = ParseStr
-
         Dim histInfo As GL.DataUtils.HistoryInfo
-        Dim values As String() = Source.Split(CChar(vbCrLf))
+        Dim values As String() = ParseStr.Split(CChar(vbCrLf))
 
         Dim i As Integer = 0
         While i <= values.GetUpperBound(0)
 
             histInfo = New GL.DataUtils.HistoryInfo()
             histInfo.Stage = CType(values(i), Integer)
-            histInfo.LotteryDay = CType(values(i + 1), String)
+            histInfo.LotteryDay = values(i + 1)
             histInfo.MainNum1 = CType(values(i + 2), Short)
             histInfo.MainNum2 = CType(values(i + 3), Short)
             histInfo.MainNum3 = CType(values(i + 4), Short)
@@ -216,10 +211,6 @@ Public Class CGLConfigUtil
         xmlDoc.XmlResolver = Nothing
         xmlDoc.Load(configFile)
 
-        ' configuration 要素の下にある appSettings 要素を開く
-        Dim configSec As System.Xml.XmlNode = _
-            xmlDoc("configuration")("appSettings")
-
         ' 開いた appSettings 要素の下にある add要素 を順番に列挙する
         Dim node As System.Xml.XmlNode
         For Each node In xmlDoc("configuration")("appSettings")
@@ -248,10 +239,6 @@ Public Class CGLConfigUtil
         Dim xmlDoc As New System.Xml.XmlDocument
         xmlDoc.XmlResolver = Nothing
         xmlDoc.Load(configFile)
-
-        ' configuration 要素の下にある appSettings 要素を開く
-        Dim configSec As System.Xml.XmlNode = _
-            xmlDoc("configuration")("appSettings")
 
         ' 開いた appSettings 要素の下にある add要素 を順番に列挙する
         Dim node As System.Xml.XmlNode
