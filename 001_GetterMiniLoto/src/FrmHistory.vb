@@ -20,7 +20,6 @@ Friend Class FrmHistory
         Dim objHistoryInfos As HistoryInfos
 
         Dim oDataTable As New DataTable
-        Dim Xml As GL.DataUtils.XmlUtils = GL.DataUtils.XmlUtils.GetInstance
 
         Try
             objHistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()

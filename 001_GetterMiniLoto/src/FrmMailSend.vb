@@ -79,10 +79,10 @@ Public Class FrmMailSend
         Dim client As SmtpClient = New SmtpClient(sSmtp, iPort)
 
         '送信先アドレス
-        Dim body As String = Me.txtToAddress.Text
+        Dim toAddress As String = Me.txtToAddress.Text
         ' Only an empty address is rejected here. Any other text goes to Send, and its failure is
         ' shown by the catch below.
-        If "".Equals(body) Then
+        If "".Equals(toAddress) Then
             GL.MsgUtils.MsgBoxUtils.ShowWarning("送信先メールアドレスを入力して下さい。")
             client.Dispose()
             Exit Sub
@@ -107,7 +107,7 @@ Public Class FrmMailSend
             End If
             ' SmtpClient.Timeout is in milliseconds.
             client.Timeout = iTimeout
-            client.Send(sFromAddress, body, _
+            client.Send(sFromAddress, toAddress, _
                         String.Concat(FrmMain.Label1.Text, FrmMain.txtTarget.Text, FrmMain.Label2.Text), _
                         EditResults())
             GL.MsgUtils.MsgBoxUtils.ShowInfomation("メールを送信しました。")
@@ -130,26 +130,26 @@ Public Class FrmMailSend
     'メールに設定する内容を編集する
     Private Function EditResults() As String
         Dim i As Integer = 0
-        Dim wk As Integer = 1
-        Dim wk2 As String = ""
+        Dim iSetNo As Integer = 1
+        Dim sResults As String = ""
         With FrmMain
             For i = 1 To .getExpect.FirstResults.Count
                 Select Case (i Mod 5)
                     Case 1
                         If i > 5 Then
-                            wk2 = String.Concat(wk2, vbCrLf)
+                            sResults = String.Concat(sResults, vbCrLf)
                         End If
-                        wk2 = String.Concat(wk2, wk.ToString.PadLeft(2, " "c), ".")
-                        wk = wk + 1
+                        sResults = String.Concat(sResults, iSetNo.ToString.PadLeft(2, " "c), ".")
+                        iSetNo = iSetNo + 1
                 End Select
                 ' Padded to width 2 so single digits line up, e.g. 7 becomes " 7".
-                wk2 = String.Concat(wk2, " ", .getExpect.FirstResults.Item(i).ToString.PadLeft(2, " "c))
+                sResults = String.Concat(sResults, " ", .getExpect.FirstResults.Item(i).ToString.PadLeft(2, " "c))
                 Select Case (i Mod 25)
                     Case 0
-                        wk2 = String.Concat(wk2, vbCrLf)
+                        sResults = String.Concat(sResults, vbCrLf)
                 End Select
             Next
         End With
-        EditResults = wk2
+        EditResults = sResults
     End Function
 End Class

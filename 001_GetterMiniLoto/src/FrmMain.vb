@@ -37,8 +37,6 @@ Friend Class FrmMain
     End Sub
 
     Private Sub btnRunLoto6_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnRunLoto6.Click
-        Dim xml As GL.DataUtils.XmlUtils
-        xml = GL.DataUtils.XmlUtils.GetInstance()
         Try
             With Me
 
@@ -46,10 +44,10 @@ Friend Class FrmMain
                 If Not (clsExpect Is Nothing) Then
                     clsExpect.Dispose()
                 End If
-                Dim myHistoryInfo As HistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
+                Dim myHistoryInfos As HistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
                 ' Returning here still runs Finally, which re-enables the button and resets the
                 ' cursor.
-                If (myHistoryInfo.Count() = 0) Then
+                If (myHistoryInfos.Count() = 0) Then
                     GL.MsgUtils.MsgBoxUtils.ShowWarning("当選履歴データがありません。" & vbCrLf & _
                                                         "インターネットに接続し、当選履歴データを取得して下さい。")
                     Return
@@ -67,8 +65,8 @@ Friend Class FrmMain
                 ' The history indexer is read at Count(), so it is 1-based and this is the latest
                 ' draw. The prediction targets the stage after it: a last stage of 1200 gives a
                 ' target of 1201.
-                clsExpect.DoExpect2(0, 0, myHistoryInfo(myHistoryInfo.Count()).Stage)
-                .txtTarget.Text = CStr(myHistoryInfo(myHistoryInfo.Count()).Stage + 1)
+                clsExpect.DoExpect2(0, 0, myHistoryInfos(myHistoryInfos.Count()).Stage)
+                .txtTarget.Text = CStr(myHistoryInfos(myHistoryInfos.Count()).Stage + 1)
 
                 Dim lngLooper As Integer
                 For lngLooper = 1 To clsExpect.FirstResults.Count
@@ -120,8 +118,8 @@ Friend Class FrmMain
     End Sub
 
     Private Sub mnuHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHistory.Click
-        Dim myHistoryInfo As HistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
-        If (myHistoryInfo.Count() = 0) Then
+        Dim myHistoryInfos As HistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
+        If (myHistoryInfos.Count() = 0) Then
             GL.MsgUtils.MsgBoxUtils.ShowWarning("当選履歴データがありません。" & vbCrLf & _
                                                 "インターネットに接続し、当選履歴データを取得して下さい。")
         Else
@@ -166,27 +164,27 @@ Friend Class FrmMain
     End Sub
 
     Private Sub mnuCsvOutput_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCsvOutput.Click
-        Dim myHistoryInfo As HistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
-        Dim myHistoryInfos As GL.DataUtils.HistoryInfo
+        Dim myHistoryInfos As HistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
+        Dim myHistoryInfo As GL.DataUtils.HistoryInfo
         ' The writer opens miniloto.csv before the empty check below, so the file is created or
         ' truncated either way.
         Dim writer As New System.IO.StreamWriter("miniloto.csv")
         Dim strEntry As String = ""
-        If (myHistoryInfo.Count() = 0) Then
+        If (myHistoryInfos.Count() = 0) Then
             writer.Dispose()
             GL.MsgUtils.MsgBoxUtils.ShowWarning("当選履歴データがありません。" & vbCrLf & _
                                                 "インターネットに接続し、当選履歴データを取得して下さい。")
         Else
-            For Each myHistoryInfos In myHistoryInfo
+            For Each myHistoryInfo In myHistoryInfos
                 ' One line per draw: stage, five main numbers, bonus. The whole file is built in
                 ' memory and written once.
-                strEntry = strEntry & myHistoryInfos.Stage & ","
-                strEntry = strEntry & CStr(myHistoryInfos.MainNum1) & ","
-                strEntry = strEntry & CStr(myHistoryInfos.MainNum2) & ","
-                strEntry = strEntry & CStr(myHistoryInfos.MainNum3) & ","
-                strEntry = strEntry & CStr(myHistoryInfos.MainNum4) & ","
-                strEntry = strEntry & CStr(myHistoryInfos.MainNum5) & ","
-                strEntry = strEntry & CStr(myHistoryInfos.BonusNum) & vbCrLf
+                strEntry = strEntry & myHistoryInfo.Stage & ","
+                strEntry = strEntry & CStr(myHistoryInfo.MainNum1) & ","
+                strEntry = strEntry & CStr(myHistoryInfo.MainNum2) & ","
+                strEntry = strEntry & CStr(myHistoryInfo.MainNum3) & ","
+                strEntry = strEntry & CStr(myHistoryInfo.MainNum4) & ","
+                strEntry = strEntry & CStr(myHistoryInfo.MainNum5) & ","
+                strEntry = strEntry & CStr(myHistoryInfo.BonusNum) & vbCrLf
             Next
             writer.Write(strEntry)
             writer.Dispose()
@@ -238,8 +236,8 @@ Friend Class FrmMain
     End Sub
 
     Private Sub mnuSimulate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSimulate.Click
-        Dim myHistoryInfo As HistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
-        If (myHistoryInfo.Count() = 0) Then
+        Dim myHistoryInfos As HistoryInfos = GL.DataUtils.XmlUtils.GetHistoryInfos()
+        If (myHistoryInfos.Count() = 0) Then
             GL.MsgUtils.MsgBoxUtils.ShowWarning("当選履歴データがありません。" & vbCrLf & _
                                                 "インターネットに接続し、当選履歴データを取得して下さい。")
             Exit Sub
