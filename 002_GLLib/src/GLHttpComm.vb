@@ -50,7 +50,7 @@ Public Class GLHttpComm : Implements IDisposable
                 ' On any error, the links gathered so far are returned, and empty input gives an
                 ' empty string.
                 For Each match As Match In regex1.Matches(HtmlStr)
-                    strResult = strResult & "" & match.Groups(1).Value & vbCrLf
+                    strResult = strResult & match.Groups(1).Value & vbCrLf
                 Next
             Catch ex As Exception
             End Try
@@ -68,7 +68,7 @@ Public Class GLHttpComm : Implements IDisposable
         Dim strResult As String = ""
         Try
             For Each match As Match In regex1.Matches(HtmlStr)
-                strResult = strResult & "" & match.Groups(1).Value & vbCrLf
+                strResult = strResult & match.Groups(1).Value & vbCrLf
             Next
         Catch ex As Exception
         End Try
@@ -80,7 +80,7 @@ Public Class GLHttpComm : Implements IDisposable
         Dim strResult As String = ""
         Try
             For Each match As Match In regex1.Matches(HtmlStr)
-                strResult = strResult & "" & match.Groups(1).Value & vbCrLf
+                strResult = strResult & match.Groups(1).Value & vbCrLf
             Next
         Catch ex As Exception
         End Try
@@ -93,7 +93,7 @@ Public Class GLHttpComm : Implements IDisposable
         Dim strResult As String = ""
         Try
             For Each match As Match In regex1.Matches(HtmlStr)
-                strResult = strResult & "" & match.Groups(1).Value & vbCrLf
+                strResult = strResult & match.Groups(1).Value & vbCrLf
             Next
         Catch ex As Exception
         End Try
